@@ -76,9 +76,9 @@ Public Class frmOff2On
             bgwItem.ReportProgress(0, "ไม่พบข้อมูล")
             Exit Sub
         End If
-        ' LF is dropped before splitting on CR, so CRLF and bare CR endings both give one entry
-        ' per line.
-        Dim _line = IO.File.ReadAllText(_filename).Replace(ChrW(10), "").Split(ChrW(13)).ToList
+        ' CRLF, bare CR and bare LF endings (as the survey is written under Mono) each give one
+        ' entry per line.
+        Dim _line = IO.File.ReadAllLines(_filename).ToList
         ' Only lines with a space are kept, which also drops blank lines. The item code is the
         ' text before the first space.
         _line.RemoveAll(Function(s) s.Contains(" ") = False)
