@@ -15,7 +15,7 @@ Public Class frmImport
         End If
         If dlgOpen.ShowDialog() <> Windows.Forms.DialogResult.OK Then Exit Sub
         Dim frm As New frmCsvOption
-        If frm.ShowDialog(Me) <> Windows.Forms.DialogResult.OK Then Exit Sub
+        If frm.ShowDialog() <> Windows.Forms.DialogResult.OK Then Exit Sub
 
         Dim tblItems As New InventDB.ItemsDataTable
         tblItems.ReadXml(My.Application.Info.DirectoryPath & "\Inventory\Items.xml")

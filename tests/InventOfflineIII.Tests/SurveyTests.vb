@@ -32,6 +32,21 @@ Public Class SurveyTests
                    End Sub)
     End Sub
 
+    <Fact>
+    Public Sub NewSurveyStartsNewFileOnlyWhenConfirmed()
+        Prepare({"B0001", "B0002"}, {"B0001 0001"})
+        RunProgram(Sub(main)
+                       Reply = DialogResult.No
+                       Click(main, "tmiNewInvent")
+                       Assert.Single(Directory.GetFiles(Inventory, "Invent*.txt"))
+                       Reply = DialogResult.Yes
+                       Click(main, "tmiNewInvent")
+                       Assert.Equal(2, Directory.GetFiles(Inventory, "Invent*.txt").Length)
+                       Assert.Equal("2 0 2 0 [0 %] [100 %]", Counts(Child(Of frmInvent)(main)))
+                   End Sub)
+        Assert.Equal(2, Messages.Count)
+    End Sub
+
     <Theory>
     <InlineData("rdbFound", "B0001", "B0003")>
     <InlineData("rdbMissing", "B0002")>

@@ -6,8 +6,9 @@ Imports System.Runtime.ExceptionServices
 ''' runs once the main window shows, and the modal dialogs that the forms open are answered in turn.
 ''' </summary>
 Friend Module Ui
-    ''' <summary>The texts of the message boxes shown, in order; each is answered with OK.</summary>
+    ''' <summary>The texts of the message boxes shown, in order; each is answered with Reply.</summary>
     Friend ReadOnly Messages As New List(Of String)
+    Friend Reply As DialogResult
     ''' <summary>Answers for the next dialogs other than message boxes, in order.</summary>
     Friend ReadOnly Dialogs As New Queue(Of Action(Of Form))
     Private ReadOnly Answered As New HashSet(Of Form)
@@ -35,6 +36,7 @@ Friend Module Ui
     Friend Sub RunProgram(body As Action(Of InventOfflineIII.frmMain))
         Messages.Clear()
         Dialogs.Clear()
+        Reply = DialogResult.OK
         Dim failure As ExceptionDispatchInfo = Nothing
         Dim answerer As New Timer With {.Interval = 20}
         AddHandler answerer.Tick, AddressOf Answer
@@ -67,7 +69,7 @@ Friend Module Ui
             Dim text = frm.GetType.GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance)
             If text IsNot Nothing Then
                 Messages.Add(CStr(text.GetValue(frm)))
-                frm.DialogResult = DialogResult.OK
+                frm.DialogResult = Reply
             ElseIf Dialogs.Count > 0 Then
                 Dialogs.Dequeue()(frm)
             Else
