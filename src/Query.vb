@@ -30,9 +30,13 @@ Public Class Query
         ' in updateItem.
         Dim sqlStr As String = "select itemid, barcode from lib_item where controlstatus=1 and barcode is not null"
         conn.Open()
-        Dim oda As New OracleDataAdapter(sqlStr, conn)
-        oda.Fill(tableItems)
-        conn.Close()
+        Try
+            Using oda As New OracleDataAdapter(sqlStr, conn)
+                oda.Fill(tableItems)
+            End Using
+        Finally
+            conn.Close()
+        End Try
         Return tableItems
     End Function
 
@@ -41,11 +45,16 @@ Public Class Query
         ' and raises no error.
         Dim sqlStr As String = "update lib_item set inventflag=1 where barcode=:barcode and controlstatus=1 "
         conn.Open()
-        Dim ocm As New OracleCommand(sqlStr, conn)
-        ' The parameter name must match :barcode in the SQL text.
-        ocm.Parameters.Add(New OracleParameter("barcode", barcode))
-        ocm.ExecuteNonQuery()
-        conn.Close()
+        ' Closed when the update fails too, so the next call can open it again.
+        Try
+            Using ocm As New OracleCommand(sqlStr, conn)
+                ' The parameter name must match :barcode in the SQL text.
+                ocm.Parameters.Add(New OracleParameter("barcode", barcode))
+                ocm.ExecuteNonQuery()
+            End Using
+        Finally
+            conn.Close()
+        End Try
     End Sub
 
 End Class

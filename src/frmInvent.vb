@@ -84,8 +84,9 @@ Public Class frmInvent
                     lblStatus.Text &= "ไม่พบข้อมูลทรัพยากร"
                     nodata += 1
                     ' Written alone, which the constructor reads back as a barcode not in the
-                    ' catalogue.
+                    ' catalogue, and kept in the in-memory list too so a repeat scan is caught above.
                     file.WriteLine(txtBarcode.Text.Trim)
+                    Invent.AddItemsRow("", txtBarcode.Text.Trim)
                 Else
                     found += 1
                     miss -= 1

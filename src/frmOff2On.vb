@@ -62,6 +62,8 @@ Public Class frmOff2On
     End Sub
 
     Private Sub btnStart_Click(sender As Object, e As EventArgs) Handles btnStart.Click
+        ' A click while the transfer still runs is ignored.
+        If bgwItem.IsBusy Then Exit Sub
         pgbProcess.Value = 0
         pgbProcess.Style = ProgressBarStyle.Marquee
         rtbRecord.Text = "กรุณารอสักครู่ ..."
@@ -103,7 +105,9 @@ Public Class frmOff2On
     End Sub
 
     Private Sub bgwItem_RunWorkerCompleted(sender As Object, e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles bgwItem.RunWorkerCompleted
-        pgbProcess.Value = 100
+        ' A failed transfer shows its error and an empty bar.
+        If e.Error IsNot Nothing Then rtbRecord.Text = e.Error.Message
+        pgbProcess.Value = If(e.Error Is Nothing, 100, 0)
         pgbProcess.Style = ProgressBarStyle.Blocks
     End Sub
 

@@ -67,6 +67,8 @@ Public Class frmOn2Off
     End Sub
 
     Private Sub btnStart_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnStart.Click
+        ' A click while the update still runs is ignored.
+        If bgwItem.IsBusy Then Exit Sub
         pgbProcess.Value = 0
         pgbProcess.Style = ProgressBarStyle.Marquee
         rtbRecord.Text = "กรุณารอสักครู่ ..."
@@ -100,9 +102,11 @@ Public Class frmOn2Off
     End Sub
 
     Private Sub bgwItem_RunWorkerCompleted(ByVal sender As System.Object, ByVal e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles bgwItem.RunWorkerCompleted
-        ' This runs after success, no data or a caught error alike. The marquee ignores Value, so
-        ' switching to Blocks is what shows the full bar.
-        pgbProcess.Value = 100
+        ' This runs after success, no data or a caught error alike; an error that DoWork does not
+        ' catch is shown here, with an empty bar. The marquee ignores Value, so switching to
+        ' Blocks is what shows the bar.
+        If e.Error IsNot Nothing Then rtbRecord.Text = e.Error.Message
+        pgbProcess.Value = If(e.Error Is Nothing, 100, 0)
         pgbProcess.Style = ProgressBarStyle.Blocks
     End Sub
 End Class

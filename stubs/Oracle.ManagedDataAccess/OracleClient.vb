@@ -63,6 +63,7 @@ Namespace Oracle.ManagedDataAccess.Client
     End Class
 
     Public Class OracleCommand
+        Implements IDisposable
         Private ReadOnly _Command As NpgsqlCommand
         Public ReadOnly Property Parameters As OracleParameterCollection
 
@@ -74,9 +75,14 @@ Namespace Oracle.ManagedDataAccess.Client
         Public Function ExecuteNonQuery() As Integer
             Return _Command.ExecuteNonQuery()
         End Function
+
+        Public Sub Dispose() Implements IDisposable.Dispose
+            _Command.Dispose()
+        End Sub
     End Class
 
     Public Class OracleDataAdapter
+        Implements IDisposable
         Private ReadOnly _Adapter As NpgsqlDataAdapter
 
         Public Sub New(selectCommandText As String, connection As OracleConnection)
@@ -86,6 +92,10 @@ Namespace Oracle.ManagedDataAccess.Client
         Public Function Fill(table As DataTable) As Integer
             Return _Adapter.Fill(table)
         End Function
+
+        Public Sub Dispose() Implements IDisposable.Dispose
+            _Adapter.Dispose()
+        End Sub
     End Class
 
 End Namespace

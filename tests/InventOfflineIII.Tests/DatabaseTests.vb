@@ -11,7 +11,9 @@ Public Class DatabaseTests
         Find(Of Button)(form, "btnConnect").PerformClick()
     End Sub
 
+    ''' <summary>Clicks start twice, the second while the work still runs, and waits for the end.</summary>
     Private Shared Sub Start(form As Form)
+        Find(Of Button)(form, "btnStart").PerformClick()
         Find(Of Button)(form, "btnStart").PerformClick()
         WaitFor(Function() Find(Of ProgressBar)(form, "pgbProcess").Style = ProgressBarStyle.Blocks)
     End Sub
@@ -43,12 +45,42 @@ Public Class DatabaseTests
         Assert.Equal({"1001 B0001", "1002 B0002", "1003 B0003"}, items.Select(Function(r) r.ItemID & " " & r.Barcode).OrderBy(Function(s) s))
     End Sub
 
-    <Fact>
-    Public Sub TransferFlagsFoundItemsOnly()
+    Private Shared Sub Execute(sql As String)
         Using conn As New NpgsqlConnection(Library)
             conn.Open()
-            Call New NpgsqlCommand("update lib_item set inventflag=0", conn).ExecuteNonQuery()
+            Call New NpgsqlCommand(sql, conn).ExecuteNonQuery()
         End Using
+    End Sub
+
+    <Fact>
+    Public Sub DatabaseErrorsAreReportedAndTransferCanBeRetried()
+        Prepare({"B0001"}, {"B0001 1001"})
+        Try
+            Execute("revoke select, update on lib_item from applib")
+            RunProgram(Sub(main)
+                           Dim failed = Sub(form As Form)
+                                            Connect(form, "localhost", "library")
+                                            Start(form)
+                                            Assert.Contains("permission denied", Find(Of RichTextBox)(form, "rtbRecord").Text)
+                                            Assert.Equal(0, Find(Of ProgressBar)(form, "pgbProcess").Value)
+                                        End Sub
+                           Click(main, "tmiOn2Off")
+                           failed(Child(Of frmOn2Off)(main))
+                           Click(main, "tmiOff2On")
+                           Dim transfer = Child(Of frmOff2On)(main)
+                           failed(transfer)
+                           Execute("grant select, update on lib_item to applib")
+                           Start(transfer)
+                           Assert.StartsWith("ถ่ายโอนเรียบร้อยแล้ว", Find(Of RichTextBox)(transfer, "rtbRecord").Text)
+                       End Sub)
+        Finally
+            Execute("grant select, update on lib_item to applib")
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub TransferFlagsFoundItemsOnly()
+        Execute("update lib_item set inventflag=0")
         Prepare({"B0001"}, {"B0001 1001", "B0002", "B0003 1003", "B0004 1004"})
         RunProgram(Sub(main)
                        Click(main, "tmiOff2On")

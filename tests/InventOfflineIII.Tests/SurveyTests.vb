@@ -21,6 +21,7 @@ Public Class SurveyTests
                        Assert.Equal("3 1 2 0 [33 %] [67 %]", Counts(survey))
                        Assert.EndsWith("ไม่พบข้อมูลทรัพยากร", Scan(survey, "X9"))
                        Assert.Equal("3 1 2 1 [33 %] [67 %]", Counts(survey))
+                       Assert.EndsWith("ทรัพยากรนี้ได้สำรวจแล้ว", Scan(survey, "X9"))
                        Assert.EndsWith("ทรัพยากรนี้ได้สำรวจแล้ว", Scan(survey, "B0002"))
                        Scan(survey, "  ")
                        Assert.Equal({"B0002 0002", "X9"}, File.ReadAllLines(SurveyFile))
