@@ -93,11 +93,11 @@ Public Class frmOff2On
             ' not shown, because the bar runs as a marquee.
             If _idx Mod 100 = 0 Then
                 Dim _count = _line.Count
-                bgwItem.ReportProgress(50, String.Format("กรุณารอสักครู่ ...{0}{1} / {2}", ChrW(13) & ChrW(10), _idx.ToString("#,##0"), _count.ToString("#,##0")))
+                bgwItem.ReportProgress(50, String.Format("กรุณารอสักครู่ ...{0}{1} / {2}", vbCrLf, _idx.ToString("#,##0"), _count.ToString("#,##0")))
             End If
             _Query.updateItem(_line(_idx).Split(" ")(0))
         Next
-        bgwItem.ReportProgress(100, String.Format("ถ่ายโอนเรียบร้อยแล้ว{0}{1} / {1}", ChrW(13) & ChrW(10), _line.Count.ToString("#,##0")))
+        bgwItem.ReportProgress(100, String.Format("ถ่ายโอนเรียบร้อยแล้ว{0}{1} / {1}", vbCrLf, _line.Count.ToString("#,##0")))
     End Sub
 
     Private Sub bgwItem_ProgressChanged(sender As Object, e As System.ComponentModel.ProgressChangedEventArgs) Handles bgwItem.ProgressChanged
