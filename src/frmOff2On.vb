@@ -80,24 +80,23 @@ Public Class frmOff2On
         End If
         ' CRLF, bare CR and bare LF endings (as the survey is written under Mono) each give one
         ' entry per line.
-        Dim _line = IO.File.ReadAllLines(_filename).ToList
-        ' Only lines with a space are kept, which also drops blank lines. The item code is the
+        Dim _lines = IO.File.ReadAllLines(_filename).ToList
+        ' Only lines with a space are kept, which also drops blank lines. The barcode is the
         ' text before the first space.
-        _line.RemoveAll(Function(s) s.Contains(" ") = False)
-        If _line.Count = 0 Then
+        _lines.RemoveAll(Function(s) s.Contains(" ") = False)
+        If _lines.Count = 0 Then
             bgwItem.ReportProgress(0, "ไม่พบข้อมูล")
             Exit Sub
         End If
-        For _idx = 0 To _line.Count - 1
+        For _idx = 0 To _lines.Count - 1
             ' Text is updated every 100 items. For 250 lines it shows 0, 100 and 200. The 50 is
             ' not shown, because the bar runs as a marquee.
             If _idx Mod 100 = 0 Then
-                Dim _count = _line.Count
-                bgwItem.ReportProgress(50, String.Format("กรุณารอสักครู่ ...{0}{1} / {2}", vbCrLf, _idx.ToString("#,##0"), _count.ToString("#,##0")))
+                bgwItem.ReportProgress(50, String.Format("กรุณารอสักครู่ ...{0}{1} / {2}", vbCrLf, _idx.ToString("#,##0"), _lines.Count.ToString("#,##0")))
             End If
-            _Query.updateItem(_line(_idx).Split(" ")(0))
+            _Query.updateItem(_lines(_idx).Split(" ")(0))
         Next
-        bgwItem.ReportProgress(100, String.Format("ถ่ายโอนเรียบร้อยแล้ว{0}{1} / {1}", vbCrLf, _line.Count.ToString("#,##0")))
+        bgwItem.ReportProgress(100, String.Format("ถ่ายโอนเรียบร้อยแล้ว{0}{1} / {1}", vbCrLf, _lines.Count.ToString("#,##0")))
     End Sub
 
     Private Sub bgwItem_ProgressChanged(sender As Object, e As System.ComponentModel.ProgressChangedEventArgs) Handles bgwItem.ProgressChanged
