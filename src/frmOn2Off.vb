@@ -41,8 +41,7 @@ Public Class frmOn2Off
             MessageBox.Show("โปรดกรอกข้อมูลให้ครบ", "", MessageBoxButtons.OK, MessageBoxIcon.Warning)
             Panel1.Enabled = False
         Else
-            Dim _status As Boolean = _Query.testConnection(server, service)
-            If (_status) Then
+            If _Query.testConnection(server, service) Then
                 'Save ไปเก็บข้อมูลไว้ใน Registry ด้วย Server
                 Dim lstServer As List(Of String) = GetSetting(My.Application.Info.ProductName, "connection", "server", "").Split(",").ToList
                 ' Moving the server to the front keeps the list free of duplicates and most recent
